@@ -61,20 +61,20 @@ Public Class ReportingTests
         Return frm.Controls(0).Controls(0).Text
     End Function
 
-    <Fact>
-    Public Sub ShowsTheReportAtThePathGivenWithoutSlashes()
-        Dim frm As New frmReporting(Servers.OpenURL, "", "", "Sales", 30, "Monthly")
+    Private Shared Sub AssertShowsTheReport(frm As frmReporting)
         Assert.Null(Show(frm))
         Assert.Equal("Monthly sales: 1200", ReportText(frm))
         frm.Close()
     End Sub
 
     <Fact>
+    Public Sub ShowsTheReportAtThePathGivenWithoutSlashes()
+        AssertShowsTheReport(New frmReporting(Servers.OpenURL, "", "", "Sales", 30, "Monthly"))
+    End Sub
+
+    <Fact>
     Public Sub SendsTheUserNameAndPasswordWhenAUserNameIsGiven()
-        Dim frm As New frmReporting(Servers.SecuredURL, "bob", "secret", "/Sales/", 30, "Monthly")
-        Assert.Null(Show(frm))
-        Assert.Equal("Monthly sales: 1200", ReportText(frm))
-        frm.Close()
+        AssertShowsTheReport(New frmReporting(Servers.SecuredURL, "bob", "secret", "/Sales/", 30, "Monthly"))
 
         For Each refused In {New frmReporting(Servers.SecuredURL, "bob", "wrong", "Sales", 30, "Monthly"),
                              New frmReporting(Servers.SecuredURL, "", "secret", "Sales", 30, "Monthly")}
