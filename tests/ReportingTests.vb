@@ -8,13 +8,17 @@ Public Class ReportServers
     Implements IDisposable
 
     Private ReadOnly Servers As New List(Of Process)
-    Public ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "WRDBReports.Tests." & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Folder As String = WriteReports(Path.Combine(Path.GetTempPath(), "WRDBReports.Tests." & Guid.NewGuid().ToString("N")))
     Public ReadOnly OpenURL As String = Start("")
     Public ReadOnly SecuredURL As String = Start("bob:secret")
 
+    Private Shared Function WriteReports(folder As String) As String
+        Directory.CreateDirectory(Path.Combine(folder, "Sales"))
+        File.WriteAllText(Path.Combine(folder, "Sales", "Monthly"), "Monthly sales: 1200")
+        Return folder
+    End Function
+
     Private Function Start(credentials As String) As String
-        Directory.CreateDirectory(Path.Combine(Folder, "Sales"))
-        File.WriteAllText(Path.Combine(Folder, "Sales", "Monthly"), "Monthly sales: 1200")
         Dim listener As New TcpListener(Net.IPAddress.Loopback, 0)
         listener.Start()
         Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port

@@ -7,10 +7,11 @@ Module ReportServer
     Sub Main(args As String())
         Dim folder = args(1)
         Dim credentials = If(args.Length > 2, args(2), "")
+        Dim prefix = "http://localhost:" & args(0) & "/ReportServer/"
         Dim listener As New HttpListener
-        listener.Prefixes.Add("http://localhost:" & args(0) & "/ReportServer/")
+        listener.Prefixes.Add(prefix)
         listener.Start()
-        Console.WriteLine("Listening at http://localhost:" & args(0) & "/ReportServer/")
+        Console.WriteLine("Listening at " & prefix)
         Do
             Dim context = listener.GetContext()
             Dim reportPath = Uri.UnescapeDataString(context.Request.Url.Query.TrimStart("?"c).Split("&"c)(0))
