@@ -1,4 +1,4 @@
-' Job 1: frmConfig shows the settings and the report list, and OK writes the edits back.
+' frmConfig shows the settings and the report list, and OK writes the edits back.
 ' The dialog's handlers only read and edit; the asserts come after ShowDialog returns.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,4 +1,4 @@
-' Jobs 2 and 3: frmReporting shows a report from the stand-in report server, reports failures through
+' frmReporting shows a report from the stand-in report server, reports failures through
 ' ErrorMsg, and reopens where it was closed.
 Imports System.IO
 Imports System.Net.Sockets
